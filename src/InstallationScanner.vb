@@ -1,0 +1,105 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' Reads Office install entries from HKEY_LOCAL_MACHINE. The version string found under
+''' HKEY_CLASSES_ROOT decides which keys are read.
+''' </summary>
+Public NotInheritable Class InstallationScanner
+
+    Public Sub New()
+    End Sub
+
+    Private Function ScanVersion(ByVal version As OfficeVersion) As List(Of ProductInfo)
+        Dim result As New List(Of ProductInfo)()
+
+        ' Office 2003 entries come from their own key and go through the legacy parser. Their
+        ' platform is then assigned explicitly here.
+        If version = OfficeVersion.Office2003 Then
+            Trace.WriteLine(String.Format(Messages.Trace_Scanning2003))
+            Dim legacyEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.Uninstall2003_Key, Messages.Uninstall2003_Filter)
+            Trace.WriteLine(String.Format(Messages.Trace_Found2003, legacyEntries.Count))
+            For Each entry As UninstallData In legacyEntries
+                Dim info As ProductInfo = ProductInfo.ParseLegacy(entry)
+                info.Platform = OfficeVersion.Office2003
+                result.Add(info)
+                Trace.WriteLine(info.ToString())
+            Next
+        Else
+            ' Newer versions read both the native and the Wow64 entries. Native ones come first in
+            ' the result, and the two lists are appended without merging.
+            Trace.WriteLine(Messages.Trace_ScanningNative)
+            Dim nativeEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.Uninstall_Key, Messages.Uninstall_Filter)
+            Trace.WriteLine(String.Format(Messages.Trace_FoundNative, nativeEntries.Count))
+            Trace.WriteLine(Messages.Trace_ScanningWow64)
+            Dim wowEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.UninstallWow64_Key, Messages.UninstallWow64_Filter)
+            Trace.WriteLine(String.Format(Messages.Trace_FoundWow64, wowEntries.Count))
+
+            For Each entry As UninstallData In nativeEntries
+                Dim info As ProductInfo = ProductInfo.Parse(version, entry)
+                result.Add(info)
+                Trace.WriteLine(String.Format(Messages.Trace_NativeProduct, info.ToString()))
+            Next
+
+            For Each entry As UninstallData In wowEntries
+                Dim info As ProductInfo = ProductInfo.Parse(version, entry)
+                result.Add(info)
+                Trace.WriteLine(String.Format(Messages.Trace_Wow64Product, info.ToString()))
+            Next
+        End If
+
+        Return result
+    End Function
+
+    ''' <summary>
+    ''' Returns Nothing for the versions listed as unsupported and throws NotSupportedException for
+    ''' any unmatched value, so callers must handle both.
+    ''' </summary>
+    Public Function DetectInstalledVersions() As List(Of ProductInfo)
+        Dim result As New List(Of ProductInfo)()
+        Dim key As RegistryKey = Registry.ClassesRoot
+        key = key.OpenSubKey(Messages.Office_ProgId_Key, False)
+        Dim version As String
+        ' A missing key becomes Unknown_Version, which reaches the exception below unless it
+        ' equals one of the listed cases.
+        If key Is Nothing Then
+            version = Messages.Unknown_Version
+        Else
+            ' The key's default value holds the version string matched below.
+            version = key.GetValue("").ToString()
+        End If
+
+        If version IsNot Nothing Then
+            Select Case version
+                Case Messages.Version_Unsupported1
+                    Return Nothing
+                Case Messages.Version_Unsupported2
+                    Return Nothing
+                Case Messages.Version_Unsupported3
+                    Return Nothing
+                Case Messages.Version_Unsupported4
+                    Return Nothing
+                Case Messages.Version_2003
+                    result = ScanVersion(OfficeVersion.Office2003)
+                    Return result
+                Case Messages.Version_2007
+                    result = ScanVersion(OfficeVersion.Office2007)
+                    Return result
+                Case Messages.Version_2010
+                    result = ScanVersion(OfficeVersion.Office2010)
+                    Return result
+                Case Messages.Version_2013
+                    result = ScanVersion(OfficeVersion.Office2013)
+                    Return result
+                Case Messages.Version_VNext
+                    result = ScanVersion(OfficeVersion.VNext)
+                    Return result
+                Case Messages.Version_VNext2
+                    result = ScanVersion(OfficeVersion.VNext2)
+                    Return result
+            End Select
+        End If
+
+        Throw New NotSupportedException(String.Format(Messages.Template_Unsupported_Version, version))
+    End Function
+
+End Class
