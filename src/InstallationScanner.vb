@@ -22,7 +22,7 @@ Public NotInheritable Class InstallationScanner
                 Dim info As ProductInfo = ProductInfo.ParseLegacy(entry)
                 info.Platform = OfficeVersion.Office2003
                 result.Add(info)
-                Trace.WriteLine(info.ToString())
+                Trace.WriteLine(info.Describe())
             Next
         Else
             ' Newer versions read both the native and the Wow64 entries. Native ones come first in
@@ -37,13 +37,13 @@ Public NotInheritable Class InstallationScanner
             For Each entry As UninstallData In nativeEntries
                 Dim info As ProductInfo = ProductInfo.Parse(version, entry)
                 result.Add(info)
-                Trace.WriteLine(String.Format(Messages.Trace_NativeProduct, info.ToString()))
+                Trace.WriteLine(String.Format(Messages.Trace_NativeProduct, info.Describe()))
             Next
 
             For Each entry As UninstallData In wowEntries
                 Dim info As ProductInfo = ProductInfo.Parse(version, entry)
                 result.Add(info)
-                Trace.WriteLine(String.Format(Messages.Trace_Wow64Product, info.ToString()))
+                Trace.WriteLine(String.Format(Messages.Trace_Wow64Product, info.Describe()))
             Next
         End If
 

@@ -78,7 +78,7 @@ Partial Public Class MainForm
 
                 For Each i As ProductInfo In li
 
-                    If i.Release.IsMounted Then
+                    If i.Release.IsCurrent Then
 
                         Select Case i.Platform
 
@@ -104,7 +104,7 @@ Partial Public Class MainForm
 
                         ' Each mounted product overwrites the title and edition, so the last one
                         ' in the list stays on screen.
-                        lblLabelTitle.Text = String.Format(Messages.Template_Office_Versions, i.Release.Name, i.DisplayName)
+                        lblLabelTitle.Text = String.Format(Messages.Template_Office_Versions, i.Release.Label, i.DisplayName)
 
                         label1.Text = String.Format(Messages.Template_Edition, i.ProductName, i.LicenseType)
 
@@ -155,13 +155,13 @@ Partial Public Class MainForm
                     ' Unmounted products become the suite's application list. Each mounted product
                     ' overwrites the suite fields, so the last one wins.
                     For Each i As ProductInfo In li
-                        If Not i.Release.IsMounted Then
+                        If Not i.Release.IsCurrent Then
                             Dim app As New OfficeApplication(i.Source.Category, i.Source.ProductName)
                             ob.Applications.Add(app)
                             Continue For
                         End If
 
-                        ob.Name = i.Release.Name
+                        ob.Name = i.Release.Label
                         ob.ServicePack = i.DisplayName
                         ob.VersionNumber = i.ProductName
                         ob.Platform = i.LicenseType

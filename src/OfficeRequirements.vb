@@ -48,7 +48,7 @@ Public NotInheritable Class ProductInfo
 
         Dim office As New ProductInfo
 
-        office.Language = LookupTable.GetLanguage(language)
+        office.Language = LookupTable.Sum_FileMapper(language)
         office.Architecture = releaseType
         office.ProductFamily = Messages.ProductFamily_Office2003
         office.ProductNumber = Messages.ProductNumber_Office2003
@@ -56,11 +56,11 @@ Public NotInheritable Class ProductInfo
         office.Region = Helpers.GetLanguageName(oPublisherCode)
         office.RegionCode = oPublisherCode
         ' The licence is always looked up with "0", since the 2003 key is not read for it.
-        office.LicenseType = LookupTable.GetLicenseType("0")
+        office.LicenseType = LookupTable.Sum_Encryption("0")
         office.Patch = Messages.Patch_Office2003
         office.ClientFlag = Messages.ClientFlag_Office2003
         office.Signature = Messages.Signature_Office2003
-        office.Release = LookupTable.GetRelease(versionNumberCode)
+        office.Release = LookupTable.Sum_ReleaseEight(versionNumberCode)
         office.Source = uninstallData
 
         ' uninstallData.ProductName must not be Nothing, or Equals throws. Names outside the four
@@ -119,23 +119,23 @@ Public NotInheritable Class ProductInfo
 
         Dim office As New ProductInfo
 
-        office.Language = LookupTable.GetLanguage(language)
+        office.Language = LookupTable.Sum_FileMapper(language)
         office.Architecture = releaseType
         office.ProductFamily = versionNumberCode
         office.ProductNumber = publisherCode
         office.ProductName = uninstallData.ProductName
         office.RegionCode = versionNumberKey
         office.Region = Helpers.GetLanguageName(versionNumberKey)
-        office.LicenseType = LookupTable.GetLicenseType(archCode)
+        office.LicenseType = LookupTable.Sum_Encryption(archCode)
         office.Patch = suiteCode
-        office.ClientFlag = LookupTable.GetClientFlag(upOrNew)
+        office.ClientFlag = LookupTable.Sum_Option(upOrNew)
         office.Signature = fullVersionStr
         office.Source = uninstallData
 
         ' Traced before the platform check, so even an Office2003 key that is about to be refused
         ' shows up as parsed.
         Trace.WriteLine(
-            String.Format(Messages.Trace_ParsedProduct, office.ToString))
+            String.Format(Messages.Trace_ParsedProduct, office.Describe()))
 
         Select Case officePlatform
 
@@ -145,7 +145,7 @@ Public NotInheritable Class ProductInfo
 
             Case OfficeVersion.Office2007
                 office.Platform = OfficeVersion.Office2007
-                office.Release = LookupTable.GetRelease2007(componentCode)
+                office.Release = LookupTable.Sum_ReleaseSix(componentCode)
 
                 If office.ProductName.Equals(Messages.ProductName2007_1) Then
                     office.DisplayName = Messages.DisplayName2007_1
@@ -161,7 +161,7 @@ Public NotInheritable Class ProductInfo
 
             Case OfficeVersion.Office2010
                 office.Platform = OfficeVersion.Office2010
-                office.Release = LookupTable.GetRelease2010(componentCode)
+                office.Release = LookupTable.Sum_ReleaseSeven(componentCode)
 
                 If office.ProductName.Equals(Messages.ProductName2010_1) Then
                     office.DisplayName = Messages.DisplayName2010_1
@@ -175,7 +175,7 @@ Public NotInheritable Class ProductInfo
 
             Case OfficeVersion.Office2013
                 office.Platform = OfficeVersion.Office2013
-                office.Release = LookupTable.GetRelease2013(componentCode)
+                office.Release = LookupTable.Sum_ReleaseFour(componentCode)
 
                 If office.ProductName.Equals(Messages.ProductName2013_1) Then
                     office.DisplayName = Messages.DisplayName2013_1
@@ -246,7 +246,7 @@ Public NotInheritable Class ProductInfo
             sb &= String.Format(Messages.Format_Signature, Signature)
         End If
         If Not Source Is Nothing Then
-            sb &= String.Format(Messages.Format_Source, Source)
+            sb &= String.Format(Messages.Format_Source, Source.ToText())
         End If
 
         Return sb

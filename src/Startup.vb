@@ -7,7 +7,7 @@ Module Startup
     ''' The main entry point for the application.
     ''' </summary>
     <STAThread()> _
-    Private Sub Main()
+    Public Sub Main()
 
         Dim rootPath = String.Empty
 
@@ -34,13 +34,13 @@ Module Startup
                     For Each product In products
                         ' If several products are priority software, the last one overwrites the
                         ' suite fields.
-                        If product.Release.IsPrioritySoftware Then
-                            suite.Name = product.Release.Version
+                        If product.Release.IsCurrent Then
+                            suite.Name = product.Release.Label
                             suite.ServicePack = product.DisplayName
                             suite.VersionNumber = product.ProductName
                             suite.Platform = product.LicenseType
                         Else
-                            Dim application As New OfficeApplication(product.Source.Name, product.Source.Version)
+                            Dim application As New OfficeApplication(product.Source.Category, product.Source.ProductName)
                             suite.Applications.Add(application)
                         End If
                     Next
