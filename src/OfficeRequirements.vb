@@ -48,6 +48,7 @@ Public NotInheritable Class ProductInfo
 
         Dim office As New ProductInfo
 
+        office.Platform = OfficeVersion.Office2003
         office.Language = LookupTable.Sum_FileMapper(language)
         office.Architecture = releaseType
         office.ProductFamily = Messages.ProductFamily_Office2003

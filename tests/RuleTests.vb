@@ -52,6 +52,7 @@ Public Class RuleTests
     Public Sub ParseLegacyDecodesAnOffice2003Code()
         Dim info As ProductInfo = ProductInfo.ParseLegacy(Entry("{90110409-6000-11D3-8CFE-0150048383C9}", "11.0.8173.0"))
 
+        Assert.Equal(OfficeVersion.Office2003, info.Platform)
         Assert.Equal("Microsoft Office Professional Enterprise Edition 2003", info.Release.Label)
         Assert.True(info.Release.IsCurrent)
         Assert.Equal("Service Pack 3", info.DisplayName)
