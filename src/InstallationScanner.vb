@@ -31,7 +31,8 @@ Public NotInheritable Class InstallationScanner
             Dim nativeEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.Uninstall_Key, Messages.Uninstall_Filter)
             Trace.WriteLine(String.Format(Messages.Trace_FoundNative, nativeEntries.Count))
             Trace.WriteLine(Messages.Trace_ScanningWow64)
-            Dim wowEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.UninstallWow64_Key, Messages.UninstallWow64_Filter)
+            ' 32-bit Windows has no Wow64 key, and ReadInstallEntries then returns Nothing.
+            Dim wowEntries As List(Of UninstallData) = If(Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.UninstallWow64_Key, Messages.UninstallWow64_Filter), New List(Of UninstallData)())
             Trace.WriteLine(String.Format(Messages.Trace_FoundWow64, wowEntries.Count))
 
             For Each entry As UninstallData In nativeEntries
