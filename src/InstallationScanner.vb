@@ -60,13 +60,14 @@ Public NotInheritable Class InstallationScanner
         Dim key As RegistryKey = Registry.ClassesRoot
         key = key.OpenSubKey(Messages.Office_ProgId_Key, False)
         Dim version As String
-        ' A missing key becomes Unknown_Version, which reaches the exception below unless it
-        ' equals one of the listed cases.
+        ' A missing key or default value becomes Unknown_Version, which reaches the exception
+        ' below unless it equals one of the listed cases.
         If key Is Nothing Then
             version = Messages.Unknown_Version
         Else
             ' The key's default value holds the version string matched below.
-            version = key.GetValue("").ToString()
+            version = key.GetValue("", Messages.Unknown_Version).ToString()
+            key.Close()
         End If
 
         If version IsNot Nothing Then

@@ -40,25 +40,3 @@ Public Module RegistryStandIn
     End Property
 
 End Module
-
-''' <summary>
-''' Runs detection in an application domain of its own: DetectInstalledVersions leaves its version
-''' key open, and Mono's registry then answers that key from its cache for the rest of the domain.
-''' </summary>
-Public Class FreshDetection
-    Inherits MarshalByRefObject
-
-    Public Function FindsNothing() As Boolean
-        Return New InstallationScanner().DetectInstalledVersions() Is Nothing
-    End Function
-
-    Public Shared Function Run() As Boolean
-        Dim domain As AppDomain = AppDomain.CreateDomain("detection", Nothing, AppDomain.CurrentDomain.SetupInformation)
-        Try
-            Return DirectCast(domain.CreateInstanceAndUnwrap(GetType(FreshDetection).Assembly.FullName, GetType(FreshDetection).FullName), FreshDetection).FindsNothing()
-        Finally
-            AppDomain.Unload(domain)
-        End Try
-    End Function
-
-End Class

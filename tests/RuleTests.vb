@@ -105,10 +105,10 @@ Public Class RegistryRuleTests
     <Fact>
     Public Sub DetectInstalledVersionsRefusesUnsupportedAndUnknownVersions()
         RegistryStandIn.Lay("[HKEY_CLASSES_ROOT\Word.Application\CurVer]" & vbLf & "@=""" & Messages.Version_Unsupported3 & """" & vbLf)
-        Assert.True(FreshDetection.Run())
+        Assert.Null(New InstallationScanner().DetectInstalledVersions())
 
         RegistryStandIn.Lay(String.Empty)
-        Assert.Throws(Of NotSupportedException)(Function() FreshDetection.Run())
+        Assert.Throws(Of NotSupportedException)(Function() New InstallationScanner().DetectInstalledVersions())
     End Sub
 
 End Class
