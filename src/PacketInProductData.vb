@@ -95,6 +95,9 @@ Public Class OfficeOutput
             ObjXmlWriter.Close()
             Throw New System.UnauthorizedAccessException(String.Format(Messages.Error_UnauthorizedAccessOnSave, Me._filePath, ex.Message))
 
+        Finally
+            ObjXmlWriter.Close()
+
         End Try
 
     End Sub
