@@ -220,7 +220,7 @@ Public NotInheritable Class LookupTable
     ''' Same contract as Sum_ReleaseThree, with a different key set. Only codes 00 through 03 are
     ''' current.
     ''' </summary>
-    Public Shared Function Sum_ReleaseFour(ByVal Value As String) As ReleaseInfo
+    Public Shared Function GetRelease2013(ByVal Value As String) As ReleaseInfo
         Dim Message As New ReleaseInfo
         ' An unmatched or not-current code keeps this False.
         Message.IsCurrent = False
@@ -521,7 +521,7 @@ Public NotInheritable Class LookupTable
     ''' Same contract as the other release lookups. The current codes are in three separate runs: 00
     ''' to 03, 16 to 21, and 38.
     ''' </summary>
-    Public Shared Function Sum_ReleaseSix(ByVal Value As String) As ReleaseInfo
+    Public Shared Function GetRelease2007(ByVal Value As String) As ReleaseInfo
         Dim Message As New ReleaseInfo
         Message.IsCurrent = False
         Select Case Value
@@ -685,7 +685,7 @@ Public NotInheritable Class LookupTable
     ''' <summary>
     ''' Same contract as the other release lookups. The current codes are 00 through 03, 13 and 20.
     ''' </summary>
-    Public Shared Function Sum_ReleaseSeven(ByVal Value As String) As ReleaseInfo
+    Public Shared Function GetRelease2010(ByVal Value As String) As ReleaseInfo
         Dim Message As New ReleaseInfo
         Message.IsCurrent = False
         Select Case Value
@@ -790,7 +790,7 @@ Public NotInheritable Class LookupTable
     ''' <summary>
     ''' Same contract as the other release lookups. The current codes are 00 through 03 and 13.
     ''' </summary>
-    Public Shared Function Sum_ReleaseEight(ByVal Value As String) As ReleaseInfo
+    Public Shared Function GetRelease2003(ByVal Value As String) As ReleaseInfo
         Dim Message As New ReleaseInfo
         Message.IsCurrent = False
         Select Case Value

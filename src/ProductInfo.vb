@@ -61,7 +61,7 @@ Public NotInheritable Class ProductInfo
         office.Patch = Messages.Patch_Office2003
         office.ClientFlag = Messages.ClientFlag_Office2003
         office.Signature = Messages.Signature_Office2003
-        office.Release = LookupTable.Sum_ReleaseEight(versionNumberCode)
+        office.Release = LookupTable.GetRelease2003(versionNumberCode)
         office.Source = uninstallData
 
         ' uninstallData.ProductName must not be Nothing, or Equals throws. Names outside the four
@@ -146,7 +146,7 @@ Public NotInheritable Class ProductInfo
 
             Case OfficeVersion.Office2007
                 office.Platform = OfficeVersion.Office2007
-                office.Release = LookupTable.Sum_ReleaseSix(componentCode)
+                office.Release = LookupTable.GetRelease2007(componentCode)
 
                 If office.ProductName.Equals(Messages.ProductName2007_1) Then
                     office.DisplayName = Messages.DisplayName2007_1
@@ -162,7 +162,7 @@ Public NotInheritable Class ProductInfo
 
             Case OfficeVersion.Office2010
                 office.Platform = OfficeVersion.Office2010
-                office.Release = LookupTable.Sum_ReleaseSeven(componentCode)
+                office.Release = LookupTable.GetRelease2010(componentCode)
 
                 If office.ProductName.Equals(Messages.ProductName2010_1) Then
                     office.DisplayName = Messages.DisplayName2010_1
@@ -176,7 +176,7 @@ Public NotInheritable Class ProductInfo
 
             Case OfficeVersion.Office2013
                 office.Platform = OfficeVersion.Office2013
-                office.Release = LookupTable.Sum_ReleaseFour(componentCode)
+                office.Release = LookupTable.GetRelease2013(componentCode)
 
                 If office.ProductName.Equals(Messages.ProductName2013_1) Then
                     office.DisplayName = Messages.DisplayName2013_1

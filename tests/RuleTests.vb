@@ -69,9 +69,9 @@ Public Class RuleTests
 
     <Fact>
     Public Sub ReleaseLookupTellsSuitesFromComponents()
-        Dim suite As ReleaseInfo = LookupTable.Sum_ReleaseSix("0030")
-        Dim component As ReleaseInfo = LookupTable.Sum_ReleaseSix("0016")
-        Dim unknown As ReleaseInfo = LookupTable.Sum_ReleaseSix("FFFF")
+        Dim suite As ReleaseInfo = LookupTable.GetRelease2007("0030")
+        Dim component As ReleaseInfo = LookupTable.GetRelease2007("0016")
+        Dim unknown As ReleaseInfo = LookupTable.GetRelease2007("FFFF")
 
         Assert.True(suite.IsCurrent)
         Assert.Equal("Microsoft Office Enterprise 2007", suite.Label)
