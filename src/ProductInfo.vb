@@ -30,7 +30,7 @@ Public NotInheritable Class ProductInfo
         ' Indexes 1 to 8 must exist or Substring throws ArgumentOutOfRangeException.
         Dim language As String = uninstallKey.Substring(1, 1)
         Dim releaseType As String = uninstallKey.Substring(2, 1)
-        Dim versionNumberCode As String = uninstallKey.Substring(3, 2)
+        Dim componentCode As String = uninstallKey.Substring(3, 2)
         Dim oPublisherCode As String = uninstallKey.Substring(5, 4)
 
         ' A digit other than 0, 1 or 2 is kept as the raw digit and ends up in Architecture.
@@ -61,7 +61,7 @@ Public NotInheritable Class ProductInfo
         office.Patch = Messages.Patch_Office2003
         office.ClientFlag = Messages.ClientFlag_Office2003
         office.Signature = Messages.Signature_Office2003
-        office.Release = LookupTable.GetRelease2003(versionNumberCode)
+        office.Release = LookupTable.GetRelease2003(componentCode)
         office.Source = uninstallData
 
         ' uninstallData.ProductName must not be Nothing, or Equals throws. Names outside the four
