@@ -597,11 +597,11 @@ Public NotInheritable Class Helpers
 							' separators. Each read opens its own subkey from registryKeyToRead
 							' instead of using registrySubKey. A missing or differently typed
 							' string becomes String.Empty.
-							entry.Category = ReadRegistryString(registryKeyToRead, _
-							 key + Messages.REGISTRY_PATH_CATEGORY + subKey, Messages.REGISTRY_VALUE_CATEGORY, _
+							entry.Name = ReadRegistryString(registryKeyToRead, _
+							 key + Messages.REGISTRY_PATH_NAME + subKey, Messages.REGISTRY_VALUE_NAME, _
 							  String.Empty)
-							entry.ProductName = ReadRegistryString(registryKeyToRead, _
-							 key + Messages.REGISTRY_PATH_PRODUCT_NAME + subKey, Messages.REGISTRY_VALUE_PRODUCT_NAME, _
+							entry.Version = ReadRegistryString(registryKeyToRead, _
+							 key + Messages.REGISTRY_PATH_VERSION + subKey, Messages.REGISTRY_VALUE_VERSION, _
 							  String.Empty)
 							entry.Suffix = ReadRegistryString(registryKeyToRead, _
 							 key + Messages.REGISTRY_PATH_SUFFIX + subKey, Messages.REGISTRY_VALUE_SUFFIX, _

@@ -110,7 +110,7 @@ Partial Public Class MainForm
 
                     Else
 
-                        richTextBox1.AppendText(String.Format(Messages.Skipping_Unmounted_Install, i.Source.Category))
+                        richTextBox1.AppendText(String.Format(Messages.Skipping_Unmounted_Install, i.Source.Name))
 
                     End If
                 Next
@@ -156,7 +156,7 @@ Partial Public Class MainForm
                     ' overwrites the suite fields, so the last one wins.
                     For Each i As ProductInfo In li
                         If Not i.Release.IsCurrent Then
-                            Dim app As New OfficeApplication(i.Source.Category, i.Source.ProductName)
+                            Dim app As New OfficeApplication(i.Source.Name, i.Source.Version)
                             ob.Applications.Add(app)
                             Continue For
                         End If

@@ -53,7 +53,7 @@ Public NotInheritable Class ProductInfo
         office.Architecture = releaseType
         office.ProductFamily = Messages.ProductFamily_Office2003
         office.ProductNumber = Messages.ProductNumber_Office2003
-        office.ProductName = uninstallData.ProductName
+        office.ProductName = uninstallData.Version
         office.Region = Helpers.GetLanguageName(oPublisherCode)
         office.RegionCode = oPublisherCode
         ' The licence is always looked up with "0", since the 2003 key is not read for it.
@@ -64,7 +64,7 @@ Public NotInheritable Class ProductInfo
         office.Release = LookupTable.GetRelease2003(componentCode)
         office.Source = uninstallData
 
-        ' uninstallData.ProductName must not be Nothing, or Equals throws. Names outside the four
+        ' uninstallData.Version must not be Nothing, or Equals throws. Names outside the four
         ' known ones still get a display name through the unknown format.
         If office.ProductName.Equals(Messages.ProductName2003_1) Then
             office.DisplayName = Messages.DisplayName2003_1
@@ -124,7 +124,7 @@ Public NotInheritable Class ProductInfo
         office.Architecture = releaseType
         office.ProductFamily = versionNumberCode
         office.ProductNumber = publisherCode
-        office.ProductName = uninstallData.ProductName
+        office.ProductName = uninstallData.Version
         office.RegionCode = versionNumberKey
         office.Region = Helpers.GetLanguageName(versionNumberKey)
         office.LicenseType = LookupTable.Sum_Encryption(archCode)

@@ -40,7 +40,7 @@ Module Startup
                             suite.VersionNumber = product.ProductName
                             suite.Platform = product.LicenseType
                         Else
-                            Dim application As New OfficeApplication(product.Source.Category, product.Source.ProductName)
+                            Dim application As New OfficeApplication(product.Source.Name, product.Source.Version)
                             suite.Applications.Add(application)
                         End If
                     Next

@@ -1,7 +1,7 @@
 Public Class UninstallData
     Public RawData As String
-    Public Category As String
-    Public ProductName As String
+    Public Name As String
+    Public Version As String
 
     Public Major As Integer
     Public Minor As Integer
@@ -13,7 +13,7 @@ Public Class UninstallData
 
     Public Overridable Function ToText() As String
         ' Argument order must match the placeholders in Format_UninstallData.
-        Return String.Format(Messages.Format_UninstallData, Category, ProductName, Major, Minor, Revision, Suffix, RawData)
+        Return String.Format(Messages.Format_UninstallData, Name, Version, Major, Minor, Revision, Suffix, RawData)
     End Function
 
 End Class

@@ -20,7 +20,7 @@ Public Class JobTests
         Assert.Equal("12.0.6612.1000", suite.ProductName)
         Assert.Equal("32-bit", suite.LicenseType)
         Assert.Equal({"Microsoft Office Excel MUI (English) 2007", "Microsoft Office Word MUI (English) 2007"},
-                     products.Where(Function(p) Not p.Release.IsCurrent).Select(Function(p) p.Source.Category).OrderBy(Function(n) n).ToArray())
+                     products.Where(Function(p) Not p.Release.IsCurrent).Select(Function(p) p.Source.Name).OrderBy(Function(n) n).ToArray())
 
         ' On 32-bit Windows there is no Wow6432Node, and Office writes under the native key.
         RegistryStandIn.Lay(RegistryStandIn.Office2007.Replace("SOFTWARE\Wow6432Node\", "SOFTWARE\"))

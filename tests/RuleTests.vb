@@ -19,7 +19,7 @@ Public Class RuleTests
     End Sub
 
     Private Shared Function Entry(ByVal code As String, ByVal version As String) As UninstallData
-        Return New UninstallData() With {.RawData = code, .Category = "Entry", .ProductName = version}
+        Return New UninstallData() With {.RawData = code, .Name = "Entry", .Version = version}
     End Function
 
     <Theory>
