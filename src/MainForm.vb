@@ -104,9 +104,9 @@ Partial Public Class MainForm
 
                         ' Each mounted product overwrites the title and edition, so the last one
                         ' in the list stays on screen.
-                        lblLabelTitle.Text = String.Format(Messages.Template_Office_Versions, i.Release.Label, i.DisplayName)
+                        lblLabelTitle.Text = String.Format(Messages.Template_Office_Versions, i.Release.Label, i.ServicePack)
 
-                        label1.Text = String.Format(Messages.Template_Edition, i.ProductName, i.LicenseType)
+                        label1.Text = String.Format(Messages.Template_Edition, i.VersionNumber, i.LicenseType)
 
                     Else
 
@@ -162,8 +162,8 @@ Partial Public Class MainForm
                         End If
 
                         ob.Name = i.Release.Label
-                        ob.ServicePack = i.DisplayName
-                        ob.VersionNumber = i.ProductName
+                        ob.ServicePack = i.ServicePack
+                        ob.VersionNumber = i.VersionNumber
                         ob.Platform = i.LicenseType
 
                     Next

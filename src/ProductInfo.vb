@@ -8,8 +8,8 @@ Public NotInheritable Class ProductInfo
     Public Architecture As String = Messages.Default_Architecture
     Public ProductFamily As String = Messages.Default_ProductFamily
     Public ProductNumber As String = Messages.Default_ProductNumber
-    Public ProductName As String = Messages.Default_ProductName
-    Public DisplayName As String = Messages.Default_DisplayName
+    Public VersionNumber As String = Messages.Default_VersionNumber
+    Public ServicePack As String = Messages.Default_ServicePack
     Public Release As ReleaseInfo = Nothing
     Public Region As String = Messages.Default_Region
     Public RegionCode As String = Messages.Default_RegionCode
@@ -53,7 +53,7 @@ Public NotInheritable Class ProductInfo
         office.Architecture = releaseType
         office.ProductFamily = Messages.ProductFamily_Office2003
         office.ProductNumber = Messages.ProductNumber_Office2003
-        office.ProductName = uninstallData.Version
+        office.VersionNumber = uninstallData.Version
         office.Region = Helpers.GetLanguageName(oPublisherCode)
         office.RegionCode = oPublisherCode
         ' The licence is always looked up with "0", since the 2003 key is not read for it.
@@ -64,18 +64,18 @@ Public NotInheritable Class ProductInfo
         office.Release = LookupTable.GetRelease2003(componentCode)
         office.Source = uninstallData
 
-        ' uninstallData.Version must not be Nothing, or Equals throws. Names outside the four
-        ' known ones still get a display name through the unknown format.
-        If office.ProductName.Equals(Messages.ProductName2003_1) Then
-            office.DisplayName = Messages.DisplayName2003_1
-        ElseIf office.ProductName.Equals(Messages.ProductName2003_2) Then
-            office.DisplayName = Messages.DisplayName2003_2
-        ElseIf office.ProductName.Equals(Messages.ProductName2003_3) Then
-            office.DisplayName = Messages.DisplayName2003_3
-        ElseIf office.ProductName.Equals(Messages.ProductName2003_4) Then
-            office.DisplayName = Messages.DisplayName2003_4
+        ' uninstallData.Version must not be Nothing, or Equals throws. Versions outside the four
+        ' known ones still get a service pack text through the unknown format.
+        If office.VersionNumber.Equals(Messages.VersionNumber2003_1) Then
+            office.ServicePack = Messages.ServicePack2003_1
+        ElseIf office.VersionNumber.Equals(Messages.VersionNumber2003_2) Then
+            office.ServicePack = Messages.ServicePack2003_2
+        ElseIf office.VersionNumber.Equals(Messages.VersionNumber2003_3) Then
+            office.ServicePack = Messages.ServicePack2003_3
+        ElseIf office.VersionNumber.Equals(Messages.VersionNumber2003_4) Then
+            office.ServicePack = Messages.ServicePack2003_4
         Else
-            office.DisplayName = String.Format(Messages.DisplayNameFormat_Unknown2003, office.ProductName)
+            office.ServicePack = String.Format(Messages.ServicePackFormat_Unknown2003, office.VersionNumber)
         End If
 
         Return office
@@ -124,7 +124,7 @@ Public NotInheritable Class ProductInfo
         office.Architecture = releaseType
         office.ProductFamily = versionNumberCode
         office.ProductNumber = publisherCode
-        office.ProductName = uninstallData.Version
+        office.VersionNumber = uninstallData.Version
         office.RegionCode = versionNumberKey
         office.Region = Helpers.GetLanguageName(versionNumberKey)
         office.LicenseType = LookupTable.Sum_Encryption(archCode)
@@ -148,53 +148,53 @@ Public NotInheritable Class ProductInfo
                 office.Platform = OfficeVersion.Office2007
                 office.Release = LookupTable.GetRelease2007(componentCode)
 
-                If office.ProductName.Equals(Messages.ProductName2007_1) Then
-                    office.DisplayName = Messages.DisplayName2007_1
-                ElseIf office.ProductName.Equals(Messages.ProductName2007_2) Then
-                    office.DisplayName = Messages.DisplayName2007_2
-                ElseIf office.ProductName.Equals(Messages.ProductName2007_3) Then
-                    office.DisplayName = Messages.DisplayName2007_3
-                ElseIf office.ProductName.Equals(Messages.ProductName2007_4) Then
-                    office.DisplayName = Messages.DisplayName2007_4
+                If office.VersionNumber.Equals(Messages.VersionNumber2007_1) Then
+                    office.ServicePack = Messages.ServicePack2007_1
+                ElseIf office.VersionNumber.Equals(Messages.VersionNumber2007_2) Then
+                    office.ServicePack = Messages.ServicePack2007_2
+                ElseIf office.VersionNumber.Equals(Messages.VersionNumber2007_3) Then
+                    office.ServicePack = Messages.ServicePack2007_3
+                ElseIf office.VersionNumber.Equals(Messages.VersionNumber2007_4) Then
+                    office.ServicePack = Messages.ServicePack2007_4
                 Else
-                    office.DisplayName = String.Format(Messages.DisplayNameFormat_Unknown2007, office.ProductName)
+                    office.ServicePack = String.Format(Messages.ServicePackFormat_Unknown2007, office.VersionNumber)
                 End If
 
             Case OfficeVersion.Office2010
                 office.Platform = OfficeVersion.Office2010
                 office.Release = LookupTable.GetRelease2010(componentCode)
 
-                If office.ProductName.Equals(Messages.ProductName2010_1) Then
-                    office.DisplayName = Messages.DisplayName2010_1
-                ElseIf office.ProductName.Equals(Messages.ProductName2010_2) Then
-                    office.DisplayName = Messages.DisplayName2010_2
-                ElseIf office.ProductName.Equals(Messages.ProductName2010_3) Then
-                    office.DisplayName = Messages.DisplayName2010_3
+                If office.VersionNumber.Equals(Messages.VersionNumber2010_1) Then
+                    office.ServicePack = Messages.ServicePack2010_1
+                ElseIf office.VersionNumber.Equals(Messages.VersionNumber2010_2) Then
+                    office.ServicePack = Messages.ServicePack2010_2
+                ElseIf office.VersionNumber.Equals(Messages.VersionNumber2010_3) Then
+                    office.ServicePack = Messages.ServicePack2010_3
                 Else
-                    office.DisplayName = String.Format(Messages.DisplayNameFormat_Unknown2010, office.ProductName)
+                    office.ServicePack = String.Format(Messages.ServicePackFormat_Unknown2010, office.VersionNumber)
                 End If
 
             Case OfficeVersion.Office2013
                 office.Platform = OfficeVersion.Office2013
                 office.Release = LookupTable.GetRelease2013(componentCode)
 
-                If office.ProductName.Equals(Messages.ProductName2013_1) Then
-                    office.DisplayName = Messages.DisplayName2013_1
-                ElseIf office.ProductName.Equals(Messages.ProductName2013_2) Then
-                    office.DisplayName = Messages.DisplayName2013_2
+                If office.VersionNumber.Equals(Messages.VersionNumber2013_1) Then
+                    office.ServicePack = Messages.ServicePack2013_1
+                ElseIf office.VersionNumber.Equals(Messages.VersionNumber2013_2) Then
+                    office.ServicePack = Messages.ServicePack2013_2
                 Else
-                    office.DisplayName = String.Format(Messages.DisplayNameFormat_Unknown2013, office.ProductName)
+                    office.ServicePack = String.Format(Messages.ServicePackFormat_Unknown2013, office.VersionNumber)
                 End If
 
-            ' For VNext platforms the product name is replaced, Release stays Nothing and
-            ' DisplayName keeps its default.
+            ' For VNext platforms the version number is replaced, Release stays Nothing and
+            ' ServicePack keeps its default.
             Case OfficeVersion.VNext
                 office.Platform = OfficeVersion.VNext
-                office.ProductName = Messages.ProductName_VNext
+                office.VersionNumber = Messages.VersionNumber_VNext
 
             Case OfficeVersion.VNext2
                 office.Platform = OfficeVersion.VNext2
-                office.ProductName = Messages.ProductName_VNext2
+                office.VersionNumber = Messages.VersionNumber_VNext2
 
             ' This also catches OfficeVersion.None.
             Case Else
@@ -222,8 +222,8 @@ Public NotInheritable Class ProductInfo
         If Not (ProductFamily.Equals(Messages.NotSet_ProductFamily) OrElse ProductNumber.Equals(Messages.NotSet_ProductNumber)) Then
             sb &= String.Format(Messages.Format_Version, ProductFamily, ProductNumber)
         End If
-        If Not ProductName.Equals(Messages.NotSet_ProductName) Then
-            sb &= String.Format(Messages.Format_ProductName, ProductName)
+        If Not VersionNumber.Equals(Messages.NotSet_VersionNumber) Then
+            sb &= String.Format(Messages.Format_VersionNumber, VersionNumber)
         End If
         If Not Release Is Nothing Then
             sb &= String.Format(Messages.Format_Release, Release.Label, Release.IsCurrent)

@@ -36,8 +36,8 @@ Module Startup
                         ' suite fields.
                         If product.Release.IsCurrent Then
                             suite.Name = product.Release.Label
-                            suite.ServicePack = product.DisplayName
-                            suite.VersionNumber = product.ProductName
+                            suite.ServicePack = product.ServicePack
+                            suite.VersionNumber = product.VersionNumber
                             suite.Platform = product.LicenseType
                         Else
                             Dim application As New OfficeApplication(product.Source.Name, product.Source.Version)

@@ -16,8 +16,8 @@ Public Class JobTests
         Dim suite As ProductInfo = products.Single(Function(p) p.Release.IsCurrent)
         Assert.Equal(OfficeVersion.Office2007, suite.Platform)
         Assert.Equal("Microsoft Office Enterprise 2007", suite.Release.Label)
-        Assert.Equal("Service Pack 3", suite.DisplayName)
-        Assert.Equal("12.0.6612.1000", suite.ProductName)
+        Assert.Equal("Service Pack 3", suite.ServicePack)
+        Assert.Equal("12.0.6612.1000", suite.VersionNumber)
         Assert.Equal("32-bit", suite.LicenseType)
         Assert.Equal({"Microsoft Office Excel MUI (English) 2007", "Microsoft Office Word MUI (English) 2007"},
                      products.Where(Function(p) Not p.Release.IsCurrent).Select(Function(p) p.Source.Name).OrderBy(Function(n) n).ToArray())

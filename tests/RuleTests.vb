@@ -32,7 +32,7 @@ Public Class RuleTests
         Assert.Equal(platform, info.Platform)
         Assert.Equal(label, info.Release.Label)
         Assert.True(info.Release.IsCurrent)
-        Assert.Equal(servicePack, info.DisplayName)
+        Assert.Equal(servicePack, info.ServicePack)
         Assert.Equal(bits, info.LicenseType)
         Assert.Equal("Language neutral", info.Region)
     End Sub
@@ -40,9 +40,9 @@ Public Class RuleTests
     <Fact>
     Public Sub ParseNamesLaterVersionsAndRefusesOthers()
         Dim vNext As ProductInfo = ProductInfo.Parse(OfficeVersion.VNext, Entry("{90160000-0011-0000-0000-0000000FF1CE}", "16.0.4266.1001"))
-        Assert.Equal(Messages.ProductName_VNext, vNext.ProductName)
+        Assert.Equal(Messages.VersionNumber_VNext, vNext.VersionNumber)
         Assert.Null(vNext.Release)
-        Assert.Equal(Messages.ProductName_VNext2, ProductInfo.Parse(OfficeVersion.VNext2, Entry("{90170000-0011-0000-0000-0000000FF1CE}", "17.0")).ProductName)
+        Assert.Equal(Messages.VersionNumber_VNext2, ProductInfo.Parse(OfficeVersion.VNext2, Entry("{90170000-0011-0000-0000-0000000FF1CE}", "17.0")).VersionNumber)
 
         Assert.Throws(Of NotSupportedException)(Function() ProductInfo.Parse(OfficeVersion.Office2003, Entry("{90120000-0030-0000-0000-0000000FF1CE}", "12.0.6612.1000")))
         Assert.Throws(Of NotImplementedException)(Function() ProductInfo.Parse(OfficeVersion.None, Entry("{90120000-0030-0000-0000-0000000FF1CE}", "12.0.6612.1000")))
@@ -55,7 +55,7 @@ Public Class RuleTests
         Assert.Equal(OfficeVersion.Office2003, info.Platform)
         Assert.Equal("Microsoft Office Professional Enterprise Edition 2003", info.Release.Label)
         Assert.True(info.Release.IsCurrent)
-        Assert.Equal("Service Pack 3", info.DisplayName)
+        Assert.Equal("Service Pack 3", info.ServicePack)
         Assert.Equal("English (United States)", info.Region)
         Assert.Equal(Messages.SuiteType_Office2003, info.Architecture)
         Assert.Equal("Release to manufacturing", info.Language)
