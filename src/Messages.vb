@@ -47,8 +47,8 @@ Public NotInheritable Class Messages
 
     Public Const Default_Language As String = "(not set)"
     Public Const NotSet_Language As String = "(not set)"
-    Public Const Default_Architecture As String = "(not set)"
-    Public Const NotSet_Architecture As String = "(not set)"
+    Public Const Default_SuiteType As String = "(not set)"
+    Public Const NotSet_SuiteType As String = "(not set)"
     Public Const Default_ProductFamily As String = "(not set)"
     Public Const NotSet_ProductFamily As String = "(not set)"
     Public Const Default_ProductNumber As String = "(not set)"
@@ -117,7 +117,7 @@ Public NotInheritable Class Messages
 #Region "Formats"
 
     Public Const Format_UninstallData As String = "{0} {1} ({2}.{3}.{4}) {5} {6}"
-    Public Const Format_Architecture As String = ", type: {0}"
+    Public Const Format_SuiteType As String = ", type: {0}"
     Public Const Format_Version As String = ", version: {0}.{1}"
     Public Const Format_VersionNumber As String = ", version number: {0}"
     Public Const Format_Release As String = ", release: {0} (suite: {1})"

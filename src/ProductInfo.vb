@@ -5,7 +5,7 @@
 Public NotInheritable Class ProductInfo
     Public Platform As OfficeVersion = OfficeVersion.None
     Public Language As String = Messages.Default_Language
-    Public Architecture As String = Messages.Default_Architecture
+    Public SuiteType As String = Messages.Default_SuiteType
     Public ProductFamily As String = Messages.Default_ProductFamily
     Public ProductNumber As String = Messages.Default_ProductNumber
     Public VersionNumber As String = Messages.Default_VersionNumber
@@ -33,7 +33,7 @@ Public NotInheritable Class ProductInfo
         Dim componentCode As String = uninstallKey.Substring(3, 2)
         Dim oPublisherCode As String = uninstallKey.Substring(5, 4)
 
-        ' A digit other than 0, 1 or 2 is kept as the raw digit and ends up in Architecture.
+        ' A digit other than 0, 1 or 2 is kept as the raw digit and ends up in SuiteType.
         Select Case releaseType
             Case "0"
                 releaseType = Messages.SuiteType_Office2003
@@ -50,7 +50,7 @@ Public NotInheritable Class ProductInfo
 
         office.Platform = OfficeVersion.Office2003
         office.Language = LookupTable.Sum_FileMapper(language)
-        office.Architecture = releaseType
+        office.SuiteType = releaseType
         office.ProductFamily = Messages.ProductFamily_Office2003
         office.ProductNumber = Messages.ProductNumber_Office2003
         office.VersionNumber = uninstallData.Version
@@ -121,7 +121,7 @@ Public NotInheritable Class ProductInfo
         Dim office As New ProductInfo
 
         office.Language = LookupTable.Sum_FileMapper(language)
-        office.Architecture = releaseType
+        office.SuiteType = releaseType
         office.ProductFamily = versionNumberCode
         office.ProductNumber = publisherCode
         office.VersionNumber = uninstallData.Version
@@ -215,8 +215,8 @@ Public NotInheritable Class ProductInfo
         If Not Language.Equals(Messages.NotSet_Language) Then
             sb = Language
         End If
-        If Not Architecture.Equals(Messages.NotSet_Architecture) Then
-            sb &= String.Format(Messages.Format_Architecture, Architecture)
+        If Not SuiteType.Equals(Messages.NotSet_SuiteType) Then
+            sb &= String.Format(Messages.Format_SuiteType, SuiteType)
         End If
         ' The version part is written only when both family and number are set, never half of it.
         If Not (ProductFamily.Equals(Messages.NotSet_ProductFamily) OrElse ProductNumber.Equals(Messages.NotSet_ProductNumber)) Then

@@ -57,7 +57,7 @@ Public Class RuleTests
         Assert.True(info.Release.IsCurrent)
         Assert.Equal("Service Pack 3", info.ServicePack)
         Assert.Equal("English (United States)", info.Region)
-        Assert.Equal(Messages.SuiteType_Office2003, info.Architecture)
+        Assert.Equal(Messages.SuiteType_Office2003, info.SuiteType)
         Assert.Equal("Release to manufacturing", info.Language)
     End Sub
 
