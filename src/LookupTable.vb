@@ -39,19 +39,19 @@ Public NotInheritable Class LookupTable
     End Function
 #End Region
 
-#Region "Secure Encryption"
+#Region "Architecture"
 
     ''' <summary>
     ''' Only "0" and "1" have their own text. Unlike the hex mapper, the fallback here does not
     ''' include the input, so every unexpected value, including Nothing, gives the same text.
     ''' </summary>
-    Public Shared Function Sum_Encryption(ByVal Value As String) As String
+    Public Shared Function GetArchitecture(ByVal Value As String) As String
         Select Case Value
-            Case "0" : Return Messages.Sum_Encryption_0
-            Case "1" : Return Messages.Sum_Encryption_1
+            Case "0" : Return Messages.Sum_Architecture_0
+            Case "1" : Return Messages.Sum_Architecture_1
 
             ' This fallback does not echo Value, so the original code is lost from the output.
-            Case Else : Return Messages.Sum_Encryption_DEFAULT
+            Case Else : Return Messages.Sum_Architecture_DEFAULT
         End Select
     End Function
 
@@ -60,7 +60,7 @@ Public NotInheritable Class LookupTable
 #Region "Option"
 
     ''' <summary>
-    ''' This is a two-state flag with the same shape as Sum_Encryption. Only "0" and "1" are
+    ''' This is a two-state flag with the same shape as GetArchitecture. Only "0" and "1" are
     ''' recognised, and every other value gets one fixed text.
     ''' </summary>
     Public Shared Function Sum_Option(ByVal Value As String) As String

@@ -106,7 +106,7 @@ Partial Public Class MainForm
                         ' in the list stays on screen.
                         lblLabelTitle.Text = String.Format(Messages.Template_Office_Versions, i.Release.Label, i.ServicePack)
 
-                        label1.Text = String.Format(Messages.Template_Edition, i.VersionNumber, i.LicenseType)
+                        label1.Text = String.Format(Messages.Template_Edition, i.VersionNumber, i.Architecture)
 
                     Else
 
@@ -164,7 +164,7 @@ Partial Public Class MainForm
                         ob.Name = i.Release.Label
                         ob.ServicePack = i.ServicePack
                         ob.VersionNumber = i.VersionNumber
-                        ob.Platform = i.LicenseType
+                        ob.Platform = i.Architecture
 
                     Next
 

@@ -13,7 +13,7 @@ Public NotInheritable Class ProductInfo
     Public Release As ReleaseInfo = Nothing
     Public Region As String = Messages.Default_Region
     Public RegionCode As String = Messages.Default_RegionCode
-    Public LicenseType As String = Messages.Default_LicenseType
+    Public Architecture As String = Messages.Default_Architecture
     Public Patch As String = Messages.Default_Patch
     Public ClientFlag As String = Messages.Default_ClientFlag
     Public Signature As String = Messages.Default_Signature
@@ -56,8 +56,8 @@ Public NotInheritable Class ProductInfo
         office.VersionNumber = uninstallData.Version
         office.Region = Helpers.GetLanguageName(oPublisherCode)
         office.RegionCode = oPublisherCode
-        ' The licence is always looked up with "0", since the 2003 key is not read for it.
-        office.LicenseType = LookupTable.Sum_Encryption("0")
+        ' The architecture is always looked up with "0", since the 2003 key is not read for it.
+        office.Architecture = LookupTable.GetArchitecture("0")
         office.Patch = Messages.Patch_Office2003
         office.ClientFlag = Messages.ClientFlag_Office2003
         office.Signature = Messages.Signature_Office2003
@@ -127,7 +127,7 @@ Public NotInheritable Class ProductInfo
         office.VersionNumber = uninstallData.Version
         office.RegionCode = versionNumberKey
         office.Region = Helpers.GetLanguageName(versionNumberKey)
-        office.LicenseType = LookupTable.Sum_Encryption(archCode)
+        office.Architecture = LookupTable.GetArchitecture(archCode)
         office.Patch = suiteCode
         office.ClientFlag = LookupTable.Sum_Option(upOrNew)
         office.Signature = fullVersionStr
@@ -234,8 +234,8 @@ Public NotInheritable Class ProductInfo
         If Not RegionCode.Equals(Messages.NotSet_RegionCode) Then
             sb &= String.Format(Messages.Format_RegionCode, RegionCode)
         End If
-        If Not LicenseType.Equals(Messages.NotSet_LicenseType) Then
-            sb &= String.Format(Messages.Format_LicenseType, LicenseType)
+        If Not Architecture.Equals(Messages.NotSet_Architecture) Then
+            sb &= String.Format(Messages.Format_Architecture, Architecture)
         End If
         If Not Patch.Equals(Messages.NotSet_Patch) Then
             sb &= String.Format(Messages.Format_Patch, Patch)

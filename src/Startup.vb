@@ -38,7 +38,7 @@ Module Startup
                             suite.Name = product.Release.Label
                             suite.ServicePack = product.ServicePack
                             suite.VersionNumber = product.VersionNumber
-                            suite.Platform = product.LicenseType
+                            suite.Platform = product.Architecture
                         Else
                             Dim application As New OfficeApplication(product.Source.Name, product.Source.Version)
                             suite.Applications.Add(application)

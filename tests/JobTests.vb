@@ -18,7 +18,7 @@ Public Class JobTests
         Assert.Equal("Microsoft Office Enterprise 2007", suite.Release.Label)
         Assert.Equal("Service Pack 3", suite.ServicePack)
         Assert.Equal("12.0.6612.1000", suite.VersionNumber)
-        Assert.Equal("32-bit", suite.LicenseType)
+        Assert.Equal("32-bit", suite.Architecture)
         Assert.Equal({"Microsoft Office Excel MUI (English) 2007", "Microsoft Office Word MUI (English) 2007"},
                      products.Where(Function(p) Not p.Release.IsCurrent).Select(Function(p) p.Source.Name).OrderBy(Function(n) n).ToArray())
 

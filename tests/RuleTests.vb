@@ -33,7 +33,7 @@ Public Class RuleTests
         Assert.Equal(label, info.Release.Label)
         Assert.True(info.Release.IsCurrent)
         Assert.Equal(servicePack, info.ServicePack)
-        Assert.Equal(bits, info.LicenseType)
+        Assert.Equal(bits, info.Architecture)
         Assert.Equal("Language neutral", info.Region)
     End Sub
 
