@@ -5,36 +5,36 @@
 ''' </summary>
 Public NotInheritable Class LookupTable
 
-#Region "File Mapper"
+#Region "Release Stage"
 
     ''' <summary>
     ''' Maps one hexadecimal digit, "0" to "9" and "A" to "F", to its message text. Anything else,
     ''' including longer strings, goes to the formatted fallback.
     ''' </summary>
-    Public Shared Function Sum_FileMapper(ByVal Value As String) As String
+    Public Shared Function GetReleaseStage(ByVal Value As String) As String
         ' Whether a lowercase "a" to "f" matches depends on the project's Option Compare setting.
         ' Under Binary comparison it falls through to the fallback.
         Select Case Value
-            Case "0" : Return Messages.Sum_File_Mapper_0
-            Case "1" : Return Messages.Sum_File_Mapper_1
-            Case "2" : Return Messages.Sum_File_Mapper_2
-            Case "3" : Return Messages.Sum_File_Mapper_3
-            Case "4" : Return Messages.Sum_File_Mapper_4
-            Case "5" : Return Messages.Sum_File_Mapper_5
-            Case "6" : Return Messages.Sum_File_Mapper_6
-            Case "7" : Return Messages.Sum_File_Mapper_7
-            Case "8" : Return Messages.Sum_File_Mapper_8
-            Case "9" : Return Messages.Sum_File_Mapper_9
-            Case "A" : Return Messages.Sum_File_Mapper_A
-            Case "B" : Return Messages.Sum_File_Mapper_B
-            Case "C" : Return Messages.Sum_File_Mapper_C
-            Case "D" : Return Messages.Sum_File_Mapper_D
-            Case "E" : Return Messages.Sum_File_Mapper_E
-            Case "F" : Return Messages.Sum_File_Mapper_F
+            Case "0" : Return Messages.Sum_ReleaseStage_0
+            Case "1" : Return Messages.Sum_ReleaseStage_1
+            Case "2" : Return Messages.Sum_ReleaseStage_2
+            Case "3" : Return Messages.Sum_ReleaseStage_3
+            Case "4" : Return Messages.Sum_ReleaseStage_4
+            Case "5" : Return Messages.Sum_ReleaseStage_5
+            Case "6" : Return Messages.Sum_ReleaseStage_6
+            Case "7" : Return Messages.Sum_ReleaseStage_7
+            Case "8" : Return Messages.Sum_ReleaseStage_8
+            Case "9" : Return Messages.Sum_ReleaseStage_9
+            Case "A" : Return Messages.Sum_ReleaseStage_A
+            Case "B" : Return Messages.Sum_ReleaseStage_B
+            Case "C" : Return Messages.Sum_ReleaseStage_C
+            Case "D" : Return Messages.Sum_ReleaseStage_D
+            Case "E" : Return Messages.Sum_ReleaseStage_E
+            Case "F" : Return Messages.Sum_ReleaseStage_F
             ' The fallback puts the raw Value into the template as {0}. A Nothing value matches
             ' none of the digit cases and formats as an empty string. If the template used an
             ' index above {0}, String.Format would throw a FormatException.
-            Case Else : Return String.Format(Messages.Sum_File_Mapper_DEFAULT, Value)
+            Case Else : Return String.Format(Messages.Sum_ReleaseStage_DEFAULT, Value)
         End Select
     End Function
 #End Region

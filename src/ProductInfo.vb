@@ -4,7 +4,7 @@
 ''' </summary>
 Public NotInheritable Class ProductInfo
     Public Platform As OfficeVersion = OfficeVersion.None
-    Public Language As String = Messages.Default_Language
+    Public ReleaseStage As String = Messages.Default_ReleaseStage
     Public SuiteType As String = Messages.Default_SuiteType
     Public ProductFamily As String = Messages.Default_ProductFamily
     Public ProductNumber As String = Messages.Default_ProductNumber
@@ -28,7 +28,7 @@ Public NotInheritable Class ProductInfo
         Helpers.ValidateGuid(uninstallKey)
 
         ' Indexes 1 to 8 must exist or Substring throws ArgumentOutOfRangeException.
-        Dim language As String = uninstallKey.Substring(1, 1)
+        Dim releaseStage As String = uninstallKey.Substring(1, 1)
         Dim releaseType As String = uninstallKey.Substring(2, 1)
         Dim componentCode As String = uninstallKey.Substring(3, 2)
         Dim oPublisherCode As String = uninstallKey.Substring(5, 4)
@@ -49,7 +49,7 @@ Public NotInheritable Class ProductInfo
         Dim office As New ProductInfo
 
         office.Platform = OfficeVersion.Office2003
-        office.Language = LookupTable.Sum_FileMapper(language)
+        office.ReleaseStage = LookupTable.GetReleaseStage(releaseStage)
         office.SuiteType = releaseType
         office.ProductFamily = Messages.ProductFamily_Office2003
         office.ProductNumber = Messages.ProductNumber_Office2003
@@ -96,7 +96,7 @@ Public NotInheritable Class ProductInfo
 
         ' Offsets follow the braced GUID layout {8-4-4-4-12}. Positions 9, 14, 19 and 24 are
         ' hyphens and are skipped, and the key needs at least 37 characters.
-        Dim language As String = uninstallKey.Substring(1, 1)
+        Dim releaseStage As String = uninstallKey.Substring(1, 1)
         Dim releaseType As String = uninstallKey.Substring(2, 1)
         Dim versionNumberCode As String = uninstallKey.Substring(3, 2)
         Dim publisherCode As String = uninstallKey.Substring(5, 4)
@@ -120,7 +120,7 @@ Public NotInheritable Class ProductInfo
 
         Dim office As New ProductInfo
 
-        office.Language = LookupTable.Sum_FileMapper(language)
+        office.ReleaseStage = LookupTable.GetReleaseStage(releaseStage)
         office.SuiteType = releaseType
         office.ProductFamily = versionNumberCode
         office.ProductNumber = publisherCode
@@ -212,8 +212,8 @@ Public NotInheritable Class ProductInfo
     Public Function Describe() As String
         Dim sb As String = String.Empty
 
-        If Not Language.Equals(Messages.NotSet_Language) Then
-            sb = Language
+        If Not ReleaseStage.Equals(Messages.NotSet_ReleaseStage) Then
+            sb = ReleaseStage
         End If
         If Not SuiteType.Equals(Messages.NotSet_SuiteType) Then
             sb &= String.Format(Messages.Format_SuiteType, SuiteType)

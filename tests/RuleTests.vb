@@ -58,7 +58,7 @@ Public Class RuleTests
         Assert.Equal("Service Pack 3", info.ServicePack)
         Assert.Equal("English (United States)", info.Region)
         Assert.Equal(Messages.SuiteType_Office2003, info.SuiteType)
-        Assert.Equal("Release to manufacturing", info.Language)
+        Assert.Equal("Release to manufacturing", info.ReleaseStage)
     End Sub
 
     <Fact>
