@@ -11,8 +11,8 @@ Public NotInheritable Class ProductInfo
     Public VersionNumber As String = Messages.Default_VersionNumber
     Public ServicePack As String = Messages.Default_ServicePack
     Public Release As ReleaseInfo = Nothing
-    Public Region As String = Messages.Default_Region
-    Public RegionCode As String = Messages.Default_RegionCode
+    Public Language As String = Messages.Default_Language
+    Public LanguageCode As String = Messages.Default_LanguageCode
     Public Architecture As String = Messages.Default_Architecture
     Public Patch As String = Messages.Default_Patch
     Public ClientFlag As String = Messages.Default_ClientFlag
@@ -31,7 +31,7 @@ Public NotInheritable Class ProductInfo
         Dim releaseStage As String = uninstallKey.Substring(1, 1)
         Dim releaseType As String = uninstallKey.Substring(2, 1)
         Dim componentCode As String = uninstallKey.Substring(3, 2)
-        Dim oPublisherCode As String = uninstallKey.Substring(5, 4)
+        Dim languageCode As String = uninstallKey.Substring(5, 4)
 
         ' A digit other than 0, 1 or 2 is kept as the raw digit and ends up in SuiteType.
         Select Case releaseType
@@ -54,8 +54,8 @@ Public NotInheritable Class ProductInfo
         office.ProductFamily = Messages.ProductFamily_Office2003
         office.ProductNumber = Messages.ProductNumber_Office2003
         office.VersionNumber = uninstallData.Version
-        office.Region = Helpers.GetLanguageName(oPublisherCode)
-        office.RegionCode = oPublisherCode
+        office.Language = Helpers.GetLanguageName(languageCode)
+        office.LanguageCode = languageCode
         ' The architecture is always looked up with "0", since the 2003 key is not read for it.
         office.Architecture = LookupTable.GetArchitecture("0")
         office.Patch = Messages.Patch_Office2003
@@ -101,7 +101,7 @@ Public NotInheritable Class ProductInfo
         Dim versionNumberCode As String = uninstallKey.Substring(3, 2)
         Dim publisherCode As String = uninstallKey.Substring(5, 4)
         Dim componentCode As String = uninstallKey.Substring(10, 4)
-        Dim versionNumberKey As String = uninstallKey.Substring(15, 4)
+        Dim languageCode As String = uninstallKey.Substring(15, 4)
         Dim archCode As String = uninstallKey.Substring(20, 1)
         Dim suiteCode As String = uninstallKey.Substring(21, 3)
         ' The last group is split into one flag character at 25 and eleven characters at 26, which
@@ -125,8 +125,8 @@ Public NotInheritable Class ProductInfo
         office.ProductFamily = versionNumberCode
         office.ProductNumber = publisherCode
         office.VersionNumber = uninstallData.Version
-        office.RegionCode = versionNumberKey
-        office.Region = Helpers.GetLanguageName(versionNumberKey)
+        office.LanguageCode = languageCode
+        office.Language = Helpers.GetLanguageName(languageCode)
         office.Architecture = LookupTable.GetArchitecture(archCode)
         office.Patch = suiteCode
         office.ClientFlag = LookupTable.Sum_Option(upOrNew)
@@ -228,11 +228,11 @@ Public NotInheritable Class ProductInfo
         If Not Release Is Nothing Then
             sb &= String.Format(Messages.Format_Release, Release.Label, Release.IsCurrent)
         End If
-        If Not Region.Equals(Messages.NotSet_Region) Then
-            sb &= String.Format(Messages.Format_Region, Region)
+        If Not Language.Equals(Messages.NotSet_Language) Then
+            sb &= String.Format(Messages.Format_Language, Language)
         End If
-        If Not RegionCode.Equals(Messages.NotSet_RegionCode) Then
-            sb &= String.Format(Messages.Format_RegionCode, RegionCode)
+        If Not LanguageCode.Equals(Messages.NotSet_LanguageCode) Then
+            sb &= String.Format(Messages.Format_LanguageCode, LanguageCode)
         End If
         If Not Architecture.Equals(Messages.NotSet_Architecture) Then
             sb &= String.Format(Messages.Format_Architecture, Architecture)

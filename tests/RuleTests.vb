@@ -34,7 +34,7 @@ Public Class RuleTests
         Assert.True(info.Release.IsCurrent)
         Assert.Equal(servicePack, info.ServicePack)
         Assert.Equal(bits, info.Architecture)
-        Assert.Equal("Language neutral", info.Region)
+        Assert.Equal("Language neutral", info.Language)
     End Sub
 
     <Fact>
@@ -56,7 +56,7 @@ Public Class RuleTests
         Assert.Equal("Microsoft Office Professional Enterprise Edition 2003", info.Release.Label)
         Assert.True(info.Release.IsCurrent)
         Assert.Equal("Service Pack 3", info.ServicePack)
-        Assert.Equal("English (United States)", info.Region)
+        Assert.Equal("English (United States)", info.Language)
         Assert.Equal(Messages.SuiteType_Office2003, info.SuiteType)
         Assert.Equal("Release to manufacturing", info.ReleaseStage)
     End Sub
