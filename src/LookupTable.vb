@@ -57,20 +57,20 @@ Public NotInheritable Class LookupTable
 
 #End Region
 
-#Region "Option"
+#Region "Build Type"
 
     ''' <summary>
     ''' This is a two-state flag with the same shape as GetArchitecture. Only "0" and "1" are
     ''' recognised, and every other value gets one fixed text.
     ''' </summary>
-    Public Shared Function Sum_Option(ByVal Value As String) As String
+    Public Shared Function GetBuildType(ByVal Value As String) As String
         Select Case Value
-            Case "0" : Return Messages.Sum_Option_0
-            Case "1" : Return Messages.Sum_Option_1
+            Case "0" : Return Messages.Sum_BuildType_0
+            Case "1" : Return Messages.Sum_BuildType_1
 
             ' The input is not shown in this text, so callers cannot tell different unexpected
             ' values apart.
-            Case Else : Return Messages.Sum_Option_DEFAULT
+            Case Else : Return Messages.Sum_BuildType_DEFAULT
         End Select
     End Function
 

@@ -277,9 +277,9 @@ Public NotInheritable Class Messages
     Public Const Sum_Architecture_0 As String = "32-bit"
     Public Const Sum_Architecture_1 As String = "64-bit"
     Public Const Sum_Architecture_DEFAULT As String = "Unknown platform"
-    Public Const Sum_Option_0 As String = "Ship build"
-    Public Const Sum_Option_1 As String = "Debug build"
-    Public Const Sum_Option_DEFAULT As String = "Unknown build"
+    Public Const Sum_BuildType_0 As String = "Ship build"
+    Public Const Sum_BuildType_1 As String = "Debug build"
+    Public Const Sum_BuildType_DEFAULT As String = "Unknown build"
 
 #End Region
 

@@ -106,7 +106,7 @@ Public NotInheritable Class ProductInfo
         Dim suiteCode As String = uninstallKey.Substring(21, 3)
         ' The last group is split into one flag character at 25 and eleven characters at 26, which
         ' together cover indexes 25 to 36.
-        Dim upOrNew As String = uninstallKey.Substring(25, 1)
+        Dim buildCode As String = uninstallKey.Substring(25, 1)
         Dim fullVersionStr As String = uninstallKey.Substring(26, 11)
 
         Select Case releaseType
@@ -129,7 +129,7 @@ Public NotInheritable Class ProductInfo
         office.Language = Helpers.GetLanguageName(languageCode)
         office.Architecture = LookupTable.GetArchitecture(archCode)
         office.Patch = suiteCode
-        office.ClientFlag = LookupTable.Sum_Option(upOrNew)
+        office.ClientFlag = LookupTable.GetBuildType(buildCode)
         office.Signature = fullVersionStr
         office.Source = uninstallData
 
