@@ -39,7 +39,7 @@ Partial Public Class MainForm
         Try
             ' Starts as OK so that an already accepted disclaimer goes straight to detection.
             Dim dr As DialogResult = DialogResult.OK
-            If Not Helpers.ReadRegistryString(Registry.CurrentUser, Messages.Disclaimer_String, Messages.Disclaimer_Value, "0").Equals("0") Then
+            If Not Helpers.ReadRegistryString(Registry.CurrentUser, Messages.Accept_Registry_Key, Messages.Accept_Registry_Value, "0").Equals("0") Then
                 ' Do nothing
             Else
 

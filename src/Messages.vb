@@ -36,8 +36,6 @@ Public NotInheritable Class Messages
     Public Const REGISTRY_VALUE_MINOR As String = "VersionMinor"
     Public Const REGISTRY_PATH_REVISION As String = "\"
     Public Const REGISTRY_VALUE_REVISION As String = "Version"
-    Public Const Disclaimer_String As String = "Software\TelraRen\OfficeDetector"
-    Public Const Disclaimer_Value As String = "DisclaimerAccepted"
     Public Const Accept_Registry_Key As String = "Software\TelraRen\OfficeDetector"
     Public Const Accept_Registry_Value As String = "DisclaimerAccepted"
 

@@ -49,14 +49,14 @@ Public Class JobTests
     <Fact>
     Public Sub AcceptedDisclaimerIsWhatMainFormReads()
         Registry.CurrentUser.DeleteSubKeyTree(Messages.Accept_Registry_Key, False)
-        Assert.Equal("0", Helpers.ReadRegistryString(Registry.CurrentUser, Messages.Disclaimer_String, Messages.Disclaimer_Value, "0"))
+        Assert.Equal("0", Helpers.ReadRegistryString(Registry.CurrentUser, Messages.Accept_Registry_Key, Messages.Accept_Registry_Value, "0"))
 
         Using form As New AgreementForm()
             form.Show()
             DirectCast(form.Controls(Messages.sName_Button_Ok), System.Windows.Forms.Button).PerformClick()
         End Using
 
-        Assert.NotEqual("0", Helpers.ReadRegistryString(Registry.CurrentUser, Messages.Disclaimer_String, Messages.Disclaimer_Value, "0"))
+        Assert.NotEqual("0", Helpers.ReadRegistryString(Registry.CurrentUser, Messages.Accept_Registry_Key, Messages.Accept_Registry_Value, "0"))
     End Sub
 
 End Class
