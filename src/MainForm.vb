@@ -145,7 +145,7 @@ Partial Public Class MainForm
 
                     ' With no supported version, a suite is still saved, with an empty service
                     ' pack, version and platform.
-                    ob.Name = Messages.Historic_Backup_Date_Time
+                    ob.Name = Messages.OFFICE_NOT_DETECTED
                     ob.ServicePack = String.Empty
                     ob.VersionNumber = String.Empty
                     ob.Platform = String.Empty

@@ -142,7 +142,6 @@ Public NotInheritable Class Messages
 #Region "Messages"
 
     Public Const OFFICE_NOT_DETECTED As String = "No supported Office installation detected"
-    Public Const Historic_Backup_Date_Time As String = "No supported Office installation detected"
     Public Const OFFICE_DETECT_CORE_ERROR As String = "Office detection failed. The report was not written."
     Public Const NoInstallationMessage As String = "No supported Office installation was found on this computer." & vbCrLf
     Public Const Template_Unsupported_Version As String = "The Office version ""{0}"" is not supported."
