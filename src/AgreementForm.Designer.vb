@@ -59,7 +59,7 @@ Partial Public Class AgreementForm
         Me.btnCancel.Name = Messages.sName_Button_Cancel
         Me.btnCancel.Size = New System.Drawing.Size(75, 23)
         Me.btnCancel.TabIndex = 3
-        Me.btnCancel.Text = Messages.sName_Btn_Cancel
+        Me.btnCancel.Text = Messages.sCancel_Text
         Me.btnCancel.UseVisualStyleBackColor = True
         '
         'AgreementForm

@@ -566,7 +566,7 @@ Public NotInheritable Class Helpers
 			Case Else
 				' An unknown code is returned as text rather than thrown. The format receives the
 				' code as passed in, not the upper-cased form.
-				Return String.Format(Messages.UNKNOWN_EXCEPTION, languageCode)
+				Return String.Format(Messages.UNKNOWN_LANGUAGE, languageCode)
 		End Select
 	End Function
 

@@ -184,7 +184,7 @@ Public NotInheritable Class Messages
     Public Const EXCEPTION_WRONG_SEGMENT_LENGTH_4 As String = "Segment 5 of the product code has {0} characters instead of 12: {1}"
     Public Const EXCEPTION_PARAMETER_NULL As String = "Parameter {0} is Nothing. {1}"
     Public Const EXCEPTION_PARAMETER_NOT_SET As String = "Parameter {0} is not set. {1}"
-    Public Const UNKNOWN_EXCEPTION As String = "Unknown language ({0})"
+    Public Const UNKNOWN_LANGUAGE As String = "Unknown language ({0})"
 
 #End Region
 
@@ -195,7 +195,7 @@ Public NotInheritable Class Messages
     Public Const sMain_IconKey As String = "$this.Icon"
     Public Const sTitle As String = "Please read the following disclaimer. Choose Accept to go on, or Cancel to quit."
     Public Const sAccept_Text As String = "Accept"
-    Public Const sName_Btn_Cancel As String = "Cancel"
+    Public Const sCancel_Text As String = "Cancel"
     Public Const sDisclaimer_FormTitle As String = "Disclaimer"
     Public Const sName_Label As String = "lblTitle"
     Public Const sName_Disclaimer As String = "rtbText"

@@ -64,7 +64,7 @@ Public Class RuleTests
     <Fact>
     Public Sub GetLanguageNameReadsCodesInAnyCaseAndNamesUnknownOnes()
         Assert.Equal("French (France)", Helpers.GetLanguageName("040c"))
-        Assert.Equal(String.Format(Messages.UNKNOWN_EXCEPTION, "zz99"), Helpers.GetLanguageName("zz99"))
+        Assert.Equal(String.Format(Messages.UNKNOWN_LANGUAGE, "zz99"), Helpers.GetLanguageName("zz99"))
     End Sub
 
     <Fact>
