@@ -89,7 +89,7 @@ Partial Public Class MainForm
         Me.menuItemExit.Name = Messages.sName_MenuExit
         Me.menuItemExit.Size = New System.Drawing.Size(92, 22)
         Me.menuItemExit.Text = Messages.sText_MenuExit
-        AddHandler Me.menuItemExit.Click, AddressOf Me.AboutClick
+        AddHandler Me.menuItemExit.Click, AddressOf Me.MenuItemClick
         '
         'menuItemHelp
         '
@@ -103,14 +103,14 @@ Partial Public Class MainForm
         Me.menuItemReadme.Name = Messages.sName_MenuReadme
         Me.menuItemReadme.Size = New System.Drawing.Size(187, 22)
         Me.menuItemReadme.Text = Messages.sText_MenuReadme
-        AddHandler Me.menuItemReadme.Click, AddressOf Me.AboutClick
+        AddHandler Me.menuItemReadme.Click, AddressOf Me.MenuItemClick
         '
         'menuItemClear
         '
         Me.menuItemClear.Name = Messages.sName_MenuClear
         Me.menuItemClear.Size = New System.Drawing.Size(187, 22)
         Me.menuItemClear.Text = Messages.sText_MenuClear
-        AddHandler Me.menuItemClear.Click, AddressOf Me.AboutClick
+        AddHandler Me.menuItemClear.Click, AddressOf Me.MenuItemClick
         '
         'toolStripSeparator1
         '
@@ -122,7 +122,7 @@ Partial Public Class MainForm
         Me.menuItemAbout.Name = Messages.sName_MenuAbout
         Me.menuItemAbout.Size = New System.Drawing.Size(187, 22)
         Me.menuItemAbout.Text = Messages.sText_MenuAbout
-        AddHandler Me.menuItemAbout.Click, AddressOf Me.AboutClick
+        AddHandler Me.menuItemAbout.Click, AddressOf Me.MenuItemClick
         '
         'pictureBox4
         '

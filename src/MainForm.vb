@@ -15,7 +15,7 @@ Partial Public Class MainForm
     ''' One handler serves every menu item and picks the action from the sender, so a newly wired
     ''' item does nothing until it has a branch here.
     ''' </summary>
-    Private Sub AboutClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MenuItemClick(ByVal sender As Object, ByVal e As EventArgs)
         Try
             If sender Is menuItemExit Then
                 Application.Exit()
