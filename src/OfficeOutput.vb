@@ -114,7 +114,7 @@ Public Class OfficeSuite
 
     <XmlAttribute("versionnumber")> Public VersionNumber As String
 
-    Private _suiteNum As List(Of OfficeApplication)
+    Private _applications As List(Of OfficeApplication)
 
     Public Sub New()
 
@@ -126,15 +126,15 @@ Public Class OfficeSuite
     ''' </summary>
     <XmlArray(ElementName:="applications")> Public Property Applications() As List(Of OfficeApplication)
         Get
-            If _suiteNum Is Nothing Then
-                _suiteNum = New List(Of OfficeApplication)
+            If _applications Is Nothing Then
+                _applications = New List(Of OfficeApplication)
             End If
-            Return _suiteNum
+            Return _applications
         End Get
         Set(ByVal value As List(Of OfficeApplication))
-            _suiteNum = value
-            If _suiteNum Is Nothing Then
-                _suiteNum = New List(Of OfficeApplication)
+            _applications = value
+            If _applications Is Nothing Then
+                _applications = New List(Of OfficeApplication)
             End If
         End Set
     End Property
