@@ -9,17 +9,17 @@ Module Startup
     <STAThread()> _
     Public Sub Main()
 
-        Dim rootPath = String.Empty
+        Dim reportPath = String.Empty
 
         Dim args = Environment.GetCommandLineArgs
 
         ' Element 0 is the program path, so Length 2 means exactly one user argument.
         If args.Length = 2 Then
             Try
-                rootPath = args(1)
+                reportPath = args(1)
                 ' The result is discarded; this only makes an invalid path throw before scanning
                 ' starts.
-                Path.GetFullPath(rootPath)
+                Path.GetFullPath(reportPath)
 
                 Dim suite As New OfficeSuite
 
@@ -48,7 +48,7 @@ Module Startup
 
                 Dim output As New OfficeOutput
                 output.Suite = suite
-                output.SaveAs(rootPath)
+                output.SaveAs(reportPath)
             Catch ex As Exception
                 ' Failures from the path check, the scan or the save all end here.
                 MessageBox.Show(Messages.OFFICE_DETECT_CORE_ERROR)
