@@ -15,7 +15,7 @@ Public NotInheritable Class InstallationScanner
         ' Office 2003 entries come from their own key and go through the legacy parser. Their
         ' platform is then assigned explicitly here.
         If version = OfficeVersion.Office2003 Then
-            Trace.WriteLine(String.Format(Messages.Trace_Scanning2003))
+            Trace.WriteLine(Messages.Trace_Scanning2003)
             Dim legacyEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.Uninstall2003_Key, Messages.Uninstall2003_Filter)
             Trace.WriteLine(String.Format(Messages.Trace_Found2003, legacyEntries.Count))
             For Each entry As UninstallData In legacyEntries
@@ -56,9 +56,7 @@ Public NotInheritable Class InstallationScanner
     ''' any unmatched value, so callers must handle both.
     ''' </summary>
     Public Function DetectInstalledVersions() As List(Of ProductInfo)
-        Dim result As New List(Of ProductInfo)()
-        Dim key As RegistryKey = Registry.ClassesRoot
-        key = key.OpenSubKey(Messages.Office_ProgId_Key, False)
+        Dim key As RegistryKey = Registry.ClassesRoot.OpenSubKey(Messages.Office_ProgId_Key, False)
         Dim version As String
         ' A missing key or default value becomes Unknown_Version, which reaches the exception
         ' below unless it equals one of the listed cases.
@@ -81,23 +79,17 @@ Public NotInheritable Class InstallationScanner
                 Case Messages.Version_Unsupported4
                     Return Nothing
                 Case Messages.Version_2003
-                    result = ScanVersion(OfficeVersion.Office2003)
-                    Return result
+                    Return ScanVersion(OfficeVersion.Office2003)
                 Case Messages.Version_2007
-                    result = ScanVersion(OfficeVersion.Office2007)
-                    Return result
+                    Return ScanVersion(OfficeVersion.Office2007)
                 Case Messages.Version_2010
-                    result = ScanVersion(OfficeVersion.Office2010)
-                    Return result
+                    Return ScanVersion(OfficeVersion.Office2010)
                 Case Messages.Version_2013
-                    result = ScanVersion(OfficeVersion.Office2013)
-                    Return result
+                    Return ScanVersion(OfficeVersion.Office2013)
                 Case Messages.Version_VNext
-                    result = ScanVersion(OfficeVersion.VNext)
-                    Return result
+                    Return ScanVersion(OfficeVersion.VNext)
                 Case Messages.Version_VNext2
-                    result = ScanVersion(OfficeVersion.VNext2)
-                    Return result
+                    Return ScanVersion(OfficeVersion.VNext2)
             End Select
         End If
 

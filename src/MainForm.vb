@@ -72,7 +72,7 @@ Partial Public Class MainForm
                 ' Nothing means the registry reported a version listed as unsupported. An empty
                 ' list adds no message and shows no logo.
                 If li Is Nothing Then
-                    richTextBox1.AppendText(String.Format(Messages.NoInstallationMessage))
+                    richTextBox1.AppendText(Messages.NoInstallationMessage)
                     Return
                 End If
 
