@@ -99,7 +99,7 @@ Public NotInheritable Class ProductInfo
         Dim releaseStage As String = uninstallKey.Substring(1, 1)
         Dim releaseType As String = uninstallKey.Substring(2, 1)
         Dim versionNumberCode As String = uninstallKey.Substring(3, 2)
-        Dim publisherCode As String = uninstallKey.Substring(5, 4)
+        Dim productNumber As String = uninstallKey.Substring(5, 4)
         Dim componentCode As String = uninstallKey.Substring(10, 4)
         Dim languageCode As String = uninstallKey.Substring(15, 4)
         Dim archCode As String = uninstallKey.Substring(20, 1)
@@ -107,7 +107,7 @@ Public NotInheritable Class ProductInfo
         ' The last group is split into one flag character at 25 and eleven characters at 26, which
         ' together cover indexes 25 to 36.
         Dim buildCode As String = uninstallKey.Substring(25, 1)
-        Dim fullVersionStr As String = uninstallKey.Substring(26, 11)
+        Dim signature As String = uninstallKey.Substring(26, 11)
 
         Select Case releaseType
             Case "0"
@@ -123,14 +123,14 @@ Public NotInheritable Class ProductInfo
         office.ReleaseStage = LookupTable.GetReleaseStage(releaseStage)
         office.SuiteType = releaseType
         office.ProductFamily = versionNumberCode
-        office.ProductNumber = publisherCode
+        office.ProductNumber = productNumber
         office.VersionNumber = uninstallData.Version
         office.LanguageCode = languageCode
         office.Language = Helpers.GetLanguageName(languageCode)
         office.Architecture = LookupTable.GetArchitecture(archCode)
         office.Patch = suiteCode
         office.ClientFlag = LookupTable.GetBuildType(buildCode)
-        office.Signature = fullVersionStr
+        office.Signature = signature
         office.Source = uninstallData
 
         ' Traced before the platform check, so even an Office2003 key that is about to be refused
