@@ -88,11 +88,9 @@ Public Class OfficeOutput
             ObjXmlWriter.Close()
 
         Catch ex As System.AccessViolationException
-            ObjXmlWriter.Close()
             Throw New System.AccessViolationException(String.Format(Messages.Error_AccessViolationOnSave, Me._filePath))
 
         Catch ex As System.UnauthorizedAccessException
-            ObjXmlWriter.Close()
             Throw New System.UnauthorizedAccessException(String.Format(Messages.Error_UnauthorizedAccessOnSave, Me._filePath, ex.Message))
 
         Finally
