@@ -12,15 +12,14 @@ Public NotInheritable Class InstallationScanner
     Private Function ScanVersion(ByVal version As OfficeVersion) As List(Of ProductInfo)
         Dim result As New List(Of ProductInfo)()
 
-        ' Office 2003 entries come from their own key and go through the legacy parser. Their
-        ' platform is then assigned explicitly here.
+        ' Office 2003 entries come from their own key and go through the legacy parser, which
+        ' sets their platform as Parse does for the later versions.
         If version = OfficeVersion.Office2003 Then
             Trace.WriteLine(Messages.Trace_Scanning2003)
             Dim legacyEntries As List(Of UninstallData) = Helpers.ReadInstallEntries(Registry.LocalMachine, Messages.Uninstall2003_Key, Messages.Uninstall2003_Filter)
             Trace.WriteLine(String.Format(Messages.Trace_Found2003, legacyEntries.Count))
             For Each entry As UninstallData In legacyEntries
                 Dim info As ProductInfo = ProductInfo.ParseLegacy(entry)
-                info.Platform = OfficeVersion.Office2003
                 result.Add(info)
                 Trace.WriteLine(info.Describe())
             Next
